@@ -1,0 +1,30 @@
+using System;
+using System.ComponentModel;
+using System.Diagnostics;
+using System.Web.Services;
+using System.Web.Services.Protocols;
+using System.Xml.Serialization;
+
+namespace VelraRoWS.FaxService {
+    using System.Xml.Serialization;
+    
+    
+    [System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.6.1586.0")]
+    [System.SerializableAttribute()]
+    [System.Diagnostics.DebuggerStepThroughAttribute()]
+    [System.ComponentModel.DesignerCategoryAttribute("code")]
+    [System.Xml.Serialization.XmlTypeAttribute(Namespace="urn:FaxWS")]
+    public class FaxCover {
+        
+        private string faxCoverNameField;
+        
+        public string FaxCoverName {
+            get {
+                return this.faxCoverNameField;
+            }
+            set {
+                this.faxCoverNameField = value;
+            }
+        }
+    }
+}
