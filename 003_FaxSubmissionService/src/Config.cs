@@ -84,7 +84,7 @@ namespace FaxSubmissionService
         {
             // Config.CheckInterval is in milliseconds, so a run that took 40000 ms with the 60000
             // ms default leaves 20000 ms until the next run.
-            long nextInterval = FaxSubmissionService.Config.CheckInterval - elapsedMilliseconds;
+            long nextInterval = Config.CheckInterval - elapsedMilliseconds;
 
             // Floor of 5 seconds, so a run that took longer than the whole interval still waits a
             // little rather than getting a zero or negative delay.

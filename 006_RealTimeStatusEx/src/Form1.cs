@@ -34,14 +34,14 @@ namespace RealTimeStatusEx
             string userId = string.Empty;
             string pwd = string.Empty;
 
-            com.velraro.ws.FaxJobId[] faxJobId = null;
-            com.velraro.ws.RealTimeFaxStatusEx[] faxStatus = null;
-            com.velraro.ws.WSError wsError = null;
+            VelraRoWS.FaxService.FaxJobId[] faxJobId = null;
+            VelraRoWS.FaxService.RealTimeFaxStatusEx[] faxStatus = null;
+            VelraRoWS.FaxService.WSError wsError = null;
             int recordsCnt = 0;
             int reocrdsFound = 0;
             string status = string.Empty;
 
-            com.velraro.ws.RealTimeFaxStatusEx fax = null;
+            VelraRoWS.FaxService.RealTimeFaxStatusEx fax = null;
 
             userId = UserId.Text.Trim();
             // The password is trimmed like the user id, so leading and trailing spaces are never
@@ -65,7 +65,7 @@ namespace RealTimeStatusEx
                 }
                 else
                 {
-                    com.velraro.ws.FaxWS service = new com.velraro.ws.FaxWS();
+                    VelraRoWS.FaxService.FaxWS service = new VelraRoWS.FaxService.FaxWS();
                     // The value is in milliseconds, so 120000 gives the whole batch two minutes.
                     service.Timeout = 120000;
 
@@ -73,10 +73,10 @@ namespace RealTimeStatusEx
                     // path. The check is case-sensitive, so "BR..." is read as a path.
                     if (fname.StartsWith("br"))
                     {
-                        faxJobId = new com.velraro.ws.FaxJobId[1];
-                        faxStatus = new com.velraro.ws.RealTimeFaxStatusEx[1];
+                        faxJobId = new VelraRoWS.FaxService.FaxJobId[1];
+                        faxStatus = new VelraRoWS.FaxService.RealTimeFaxStatusEx[1];
 
-                        faxJobId[0] = new com.velraro.ws.FaxJobId();
+                        faxJobId[0] = new VelraRoWS.FaxService.FaxJobId();
                         faxJobId[0].JobId = fname.ToString();
 
                         // On false, only wsError is read. faxStatus is used only when the call
@@ -163,8 +163,8 @@ namespace RealTimeStatusEx
 
                         recordsCnt = reocrdsFound;
 
-                        faxJobId = new com.velraro.ws.FaxJobId[recordsCnt];
-                        faxStatus = new com.velraro.ws.RealTimeFaxStatusEx[recordsCnt];
+                        faxJobId = new VelraRoWS.FaxService.FaxJobId[recordsCnt];
+                        faxStatus = new VelraRoWS.FaxService.RealTimeFaxStatusEx[recordsCnt];
 
                         // The counter is reused as the write index for the second pass over the
                         // same file.
@@ -182,7 +182,7 @@ namespace RealTimeStatusEx
                                     line = line.TrimStart();
                                     line = line.TrimEnd();
 
-                                    faxJobId[reocrdsFound] = new com.velraro.ws.FaxJobId();
+                                    faxJobId[reocrdsFound] = new VelraRoWS.FaxService.FaxJobId();
                                     faxJobId[reocrdsFound].JobId = line;
 
                                     reocrdsFound++;

@@ -41,7 +41,7 @@ namespace FaxSubmissionService.FaxService {
         
         /// <remarks/>
         public FaxWS() {
-            this.Url = "http://webservicedemo.velraro.com/Dornerel32SP/FaxWS.asmx";
+            this.Url = System.Configuration.ConfigurationManager.AppSettings["FaxWSUrl"];
         }
         
         /// <remarks/>
