@@ -1,0 +1,49 @@
+#!/usr/bin/env bash
+# Starts or stops the services the programs use, all on this machine (see README):
+#   the FaxWS stand-in       http://localhost:8090/FaxWS.asmx   (stubs/FaxWS)
+#   005 notifications        http://localhost:8091/             (005_notifications/src)
+# both under fastcgi-mono-server4 behind nginx. Their files go to run/.
+# Usage: scripts/services.sh start|stop   (build first: dotnet build Fax.sln)
+set -e
+top=$(cd "$(dirname "$0")/.." && pwd)
+run=$top/run
+
+stop() {
+  for f in "$run"/*.pid; do
+    [ -f "$f" ] || continue
+    kill "$(cat "$f")" 2>/dev/null || true
+    rm -f "$f"
+  done
+}
+
+wait_for() {
+  for _ in $(seq 1 60); do
+    curl -s -o /dev/null "$1" && return 0
+    sleep 1
+  done
+  echo "no answer from $1" >&2
+  return 1
+}
+
+fastcgi() {  # name port app-folder
+  (cd "$run" && MONO_IOMAP=all nohup fastcgi-mono-server4 /applications=/:"$3"/ /socket=tcp:127.0.0.1:"$2" \
+    > "$run/$1.log" 2>&1 & echo $! > "$run/$1.pid")
+}
+
+start() {
+  stop
+  mkdir -p "$run/nginx-tmp" "$run/notifications"
+  sed -e "s|@RUN@|$run|g" -e "s|@TOP@|$top|g" "$top/scripts/nginx.conf" > "$run/nginx.conf"
+  fastcgi faxws 9001 "$top/stubs/FaxWS"
+  fastcgi notifications 9002 "$top/005_notifications/src"
+  nginx -c "$run/nginx.conf"
+  wait_for "http://localhost:8090/FaxWS.asmx?wsdl"
+  wait_for "http://localhost:8091/WebService.asmx?wsdl"
+  echo "services started"
+}
+
+case "$1" in
+  start) start ;;
+  stop) stop; echo "services stopped" ;;
+  *) echo "usage: $0 start|stop" >&2; exit 2 ;;
+esac
