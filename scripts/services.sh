@@ -2,7 +2,9 @@
 # Starts or stops the services the programs use, all on this machine (see README):
 #   the FaxWS stand-in       http://localhost:8090/FaxWS.asmx   (stubs/FaxWS)
 #   005 notifications        http://localhost:8091/             (005_notifications/src)
-# both under fastcgi-mono-server4 behind nginx. Their files go to run/.
+# both under fastcgi-mono-server4 behind nginx, and the SQL Server stand-in on localhost,1433
+# (stubs/SqlServer) with its database run/fax.db, made from 003's FaxSubmissions.sql when missing.
+# Their files go to run/.
 # Usage: scripts/services.sh start|stop   (build first: dotnet build Fax.sln)
 set -e
 top=$(cd "$(dirname "$0")/.." && pwd)
@@ -34,6 +36,9 @@ start() {
   stop
   mkdir -p "$run/nginx-tmp" "$run/notifications"
   sed -e "s|@RUN@|$run|g" -e "s|@TOP@|$top|g" "$top/scripts/nginx.conf" > "$run/nginx.conf"
+  [ -f "$run/fax.db" ] || sqlite3 "$run/fax.db" < "$top/003_FaxSubmissionService/src/FaxSubmissions.sql"
+  (cd "$run" && nohup dotnet "$top/stubs/SqlServer/bin/Debug/net10.0/SqlServerStub.dll" fax.db 1433 \
+    > "$run/sqlserver.log" 2>&1 & echo $! > "$run/sqlserver.pid")
   fastcgi faxws 9001 "$top/stubs/FaxWS"
   fastcgi notifications 9002 "$top/005_notifications/src"
   nginx -c "$run/nginx.conf"
