@@ -821,9 +821,9 @@ namespace FaxWSSample
 			faxJob.SenderName = "Sample Name";
 			faxJob.SenderPhone = "Sample Phone";
 
-			// A cover name is sent only when the selected index is above zero. No selection (-1)
-			// and index 0 both send an empty cover name.
-			if (lstCovers.SelectedIndex > 0)
+			// A cover name is sent when a cover is selected; no selection (-1) sends an empty
+			// cover name.
+			if (lstCovers.SelectedIndex >= 0)
 			{
 				faxJob.CoverName = lstCovers.SelectedItem.ToString();
 			}

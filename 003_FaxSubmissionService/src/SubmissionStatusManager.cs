@@ -23,12 +23,15 @@ namespace FaxSubmissionService
                     log.Debug("Converted from 0 integer to SubmissionStatus.Unkonwn");
                     return SubmissionStatus.NotSubmitted;
                         case 1:
-                    log.Debug("Converted from 1 integer to SubmissionStatus.Success");
-                    return SubmissionStatus.Success;
+                    log.Debug("Converted from 1 integer to SubmissionStatus.Submitting");
+                    return SubmissionStatus.Submitting;
                         case 2:
-                    log.Debug("Converted from 2 integer to SubmissionStatus.Failed");
+                    log.Debug("Converted from 2 integer to SubmissionStatus.Success");
+                    return SubmissionStatus.Success;
+                        case 3:
+                    log.Debug("Converted from 3 integer to SubmissionStatus.Failed");
                     return SubmissionStatus.Failed;
-                    // Any code other than 0, 1 or 2 throws, so a new stored value needs a new case
+                    // Any code other than 0 to 3 throws, so a new stored value needs a new case
                     // here.
                     default:
                     throw new Exception(string.Format("Unknown SubmissionStatusId {0}", submissionStatusId));
@@ -41,8 +44,7 @@ namespace FaxSubmissionService
         }
 
         /// <summary>
-        /// Returns the enum's underlying value, so the round trip only holds while the enum values
-        /// stay 0, 1 and 2.
+        /// Returns the enum's underlying value, the code ConvertIntToSubmissionStatus reads back.
         /// </summary>
         public static Int16 ConvertSubmissionStatusToInt(SubmissionStatus submissionStatus)
         {

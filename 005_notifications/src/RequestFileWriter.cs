@@ -50,10 +50,10 @@ namespace notifications
                     throw new InvalidOperationException("FaxJobId must be usable as a file name");
                 }
 
-                if (!Directory.Exists(Config.FileStorageLocation))
+                if (!Directory.Exists(fileStorageLocation))
                 {
                     log.WarnFormat("FileStorageLocation does not exist, creating");
-                    Directory.CreateDirectory(Config.FileStorageLocation);
+                    Directory.CreateDirectory(fileStorageLocation);
                 }
 
                 string path = string.Format("{0}{1}", fileStorageLocation, request.StatusFileName);
