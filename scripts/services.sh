@@ -13,7 +13,9 @@ run=$top/run
 stop() {
   for f in "$run"/*.pid; do
     [ -f "$f" ] || continue
-    kill "$(cat "$f")" 2>/dev/null || true
+    pid=$(cat "$f")
+    kill "$pid" 2>/dev/null || true
+    for _ in $(seq 50); do kill -0 "$pid" 2>/dev/null || break; sleep 0.2; done
     rm -f "$f"
   done
 }
@@ -28,7 +30,7 @@ wait_for() {
 }
 
 fastcgi() {  # name port app-folder
-  (cd "$run" && MONO_IOMAP=all nohup fastcgi-mono-server4 /applications=/:"$3"/ /socket=tcp:127.0.0.1:"$2" \
+  (cd "$run" || exit 1; MONO_IOMAP=all nohup fastcgi-mono-server4 /applications=/:"$3"/ /socket=tcp:127.0.0.1:"$2" \
     > "$run/$1.log" 2>&1 & echo $! > "$run/$1.pid")
 }
 
@@ -37,7 +39,7 @@ start() {
   mkdir -p "$run/nginx-tmp" "$run/notifications"
   sed -e "s|@RUN@|$run|g" -e "s|@TOP@|$top|g" "$top/scripts/nginx.conf" > "$run/nginx.conf"
   [ -f "$run/fax.db" ] || sqlite3 "$run/fax.db" < "$top/003_FaxSubmissionService/src/FaxSubmissions.sql"
-  (cd "$run" && nohup dotnet "$top/stubs/SqlServer/bin/Debug/net10.0/SqlServerStub.dll" fax.db 1433 \
+  (cd "$run" || exit 1; nohup dotnet "$top/stubs/SqlServer/bin/Debug/net10.0/SqlServerStub.dll" fax.db 1433 \
     > "$run/sqlserver.log" 2>&1 & echo $! > "$run/sqlserver.pid")
   fastcgi faxws 9001 "$top/stubs/FaxWS"
   fastcgi notifications 9002 "$top/005_notifications/src"

@@ -1,0 +1,237 @@
+extern alias FaxWSSample;
+
+using System;
+using System.Linq;
+using Xunit;
+using FaxClientEx = FaxWSSample::FaxWSSample.FaxClientEx;
+using Extensions = FaxWSSample::FaxWSSample.Extensions;
+
+namespace Fax.Tests
+{
+    /// <summary>002 FaxWSSample: the FaxClientEx window against the FaxWS stand-in.</summary>
+    public class FaxWSSampleTests
+    {
+        private static void Window(Action<FaxClientEx> test)
+        {
+            WindowDriver.Run(() => new FaxClientEx(), test);
+        }
+
+        private static void LogIn(FaxClientEx form, string pin = "1234")
+        {
+            form.Type("txtUserID", "demo");
+            form.Type("txtPIN", pin);
+        }
+
+        private static void AddRecipient(FaxClientEx form, string name, string number)
+        {
+            form.Type("txtRecipName", name);
+            form.Type("txtRecipNumber", number);
+            form.Press("btnAddRecip");
+        }
+
+        private static void AddDocument(FaxClientEx form, string path)
+        {
+            form.Type("txtFileName", path);
+            form.Press("btnAddFile");
+        }
+
+        [Fact]
+        public void J2_1_AddRecipients()
+        {
+            Window(form =>
+            {
+                AddRecipient(form, "Ann", "555-0100");
+                AddRecipient(form, "Bob", "555-0101");
+                Assert.Equal(new[] { "Ann", "Bob" }, form.Items("lstRecipName"));
+                Assert.Equal(new[] { "555-0100", "555-0101" }, form.Items("lstFaxNumbers"));
+
+                AddRecipient(form, " ", "555-0102");
+                Assert.Equal("Please supply a recipient name", WindowDriver.LastMessage);
+                AddRecipient(form, "Cy", "");
+                Assert.Equal("Please supply a recipient fax number", WindowDriver.LastMessage);
+                Assert.Equal(2, form.Items("lstFaxNumbers").Length);
+            });
+        }
+
+        [Fact]
+        public void J2_2_AddDocuments()
+        {
+            string browsed = TestFiles.Write(TestFiles.Tiff(1), ".tif");
+            Window(form =>
+            {
+                AddDocument(form, "/tmp/typed.pdf");
+                WindowDriver.FileToOpen = browsed;
+                form.Press("buttonBrowse");
+                form.Press("btnAddFile");
+                Assert.Equal(new[] { "/tmp/typed.pdf", browsed }, form.Items("lstFiles"));
+
+                AddDocument(form, "");
+                Assert.Equal("Please supply a filename", WindowDriver.LastMessage);
+                Assert.Equal(2, form.Items("lstFiles").Length);
+            });
+        }
+
+        [Fact]
+        public void J2_3_GetCovers()
+        {
+            Window(form =>
+            {
+                LogIn(form);
+                form.Press("btnGetCovers");
+                Assert.Equal(new[] { "Standard", "Confidential", "Urgent" }, form.Items("lstCovers"));
+
+                LogIn(form, "0000");
+                form.Press("btnGetCovers");
+                Assert.Equal("Get Cover list failed with error: Invalid user id or PIN", WindowDriver.LastMessage);
+            });
+        }
+
+        [Fact]
+        public void J2_4_SendFax()
+        {
+            Window(form =>
+            {
+                LogIn(form);
+                form.Press("btnGetCovers");
+                form.Find<System.Windows.Forms.ListBox>("lstCovers").SelectedIndex = 0;
+                form.Type("txtCoverSub", "Quarterly report");
+                form.Type("txtNotifyEmailAddress", "ann@example.com");
+                AddRecipient(form, "Ann", "555-0100");
+                AddRecipient(form, "Bob", "555-0101");
+                AddDocument(form, TestFiles.Write(TestFiles.Tiff(2), ".tif"));
+                form.Press("btnSendFax");
+
+                Assert.Matches(@"^Fax Server current Time To Free Port \d+ sec\.$", WindowDriver.LastMessage);
+                string[] jobIds = form.Items("lstJobIDs");
+                Assert.Equal(2, jobIds.Length);
+                Assert.All(jobIds, id => Assert.StartsWith("br", id));
+                Assert.NotEqual(jobIds[0], jobIds[1]);
+            });
+        }
+
+        [Fact]
+        public void J2_4_SendFax_RefusesMissingFieldsAndServiceErrors()
+        {
+            Window(form =>
+            {
+                form.Press("btnSendFax");
+                Assert.Equal("Please Enter User ID", WindowDriver.LastMessage);
+                form.Type("txtUserID", "demo");
+                form.Press("btnSendFax");
+                Assert.Equal("Please Enter Password", WindowDriver.LastMessage);
+                form.Type("txtPIN", "1234");
+                form.Press("btnSendFax");
+                Assert.Equal("You must supply at least one recipient", WindowDriver.LastMessage);
+                AddRecipient(form, "Ann", "no digits");
+                form.Press("btnSendFax");
+                Assert.Equal("You must supply at least one document", WindowDriver.LastMessage);
+
+                AddDocument(form, TestFiles.Write(new byte[] { 1 }, ".pdf"));
+                form.Press("btnSendFax");
+                Assert.Equal("Send Fax failed with error: Recipient fax number has no digits: no digits", WindowDriver.LastMessage);
+                Assert.Empty(form.Items("lstJobIDs"));
+            });
+        }
+
+        [Fact]
+        public void J2_5_GetFaxStatus()
+        {
+            Window(form =>
+            {
+                LogIn(form);
+                AddRecipient(form, "Ann", "555-0100");
+                AddDocument(form, TestFiles.Write(TestFiles.Tiff(1), ".tif"));
+                form.Press("btnSendFax");
+                form.Type("txtJobId", "br0");
+                form.Press("btnAddJobID");
+
+                Assert.True(form.PressUntil("btnFaxStatus", () => form.Items("lstJobStatusID").FirstOrDefault() == "3"));
+                Assert.Matches(@"^In Progress: \([01] of 1\)$", form.Items("lstJobStatusDesc")[0]);
+                Assert.True(form.PressUntil("btnFaxStatus", () => form.Items("lstJobStatusID").FirstOrDefault() == "1"));
+                Assert.Equal(new[] { "Success" }, form.Items("lstJobStatusDesc"));
+
+                LogIn(form, "0000");
+                form.Press("btnFaxStatus");
+                Assert.Equal("Get Fax Status failed with error: Invalid user id or PIN", WindowDriver.LastMessage);
+            });
+        }
+
+        [Fact]
+        public void J2_6_CancelFax()
+        {
+            Window(form =>
+            {
+                LogIn(form);
+                AddRecipient(form, "Ann", "555-0100");
+                AddDocument(form, TestFiles.Write(new byte[] { 1 }, ".pdf"));
+                form.Find<System.Windows.Forms.DateTimePicker>("dtSchedule").Value = DateTime.Now.AddHours(1);
+                form.Press("btnSendFax");
+                string jobId = form.Items("lstJobIDs").Single();
+
+                form.Type("textBoxCancelJobId", jobId);
+                form.Press("buttonCancelFax");
+                Assert.Equal("Successfully cancelled job", form.Find<System.Windows.Forms.TextBox>("textBoxCancelStatusDescription").Text);
+                form.Press("btnFaxStatus");
+                Assert.Equal(new[] { "Failed: cancelled" }, form.Items("lstJobStatusDesc"));
+
+                form.Press("buttonCancelFax");
+                Assert.Equal("Job " + jobId + " has already finished", form.Find<System.Windows.Forms.TextBox>("textBoxCancelStatusDescription").Text);
+                form.Type("textBoxCancelJobId", "");
+                form.Press("buttonCancelFax");
+                Assert.Equal("Please Enter JobId to cancel", WindowDriver.LastMessage);
+            });
+        }
+
+        [Fact]
+        public void J2_7_ClearListsAndResetForm()
+        {
+            Window(form =>
+            {
+                AddRecipient(form, "Ann", "555-0100");
+                AddDocument(form, "/tmp/a.pdf");
+                form.Type("txtJobId", "br1");
+                form.Press("btnAddJobID");
+
+                WindowDriver.Answer = System.Windows.Forms.DialogResult.No;
+                form.Press("btnRecipListClear");
+                form.Press("btnFormReset");
+                Assert.Single(form.Items("lstRecipName"));
+                Assert.Single(form.Items("lstFiles"));
+
+                WindowDriver.Answer = System.Windows.Forms.DialogResult.Yes;
+                form.Press("btnRecipListClear");
+                Assert.Empty(form.Items("lstRecipName"));
+                Assert.Empty(form.Items("lstFaxNumbers"));
+                form.Press("btnFileListClear");
+                Assert.Empty(form.Items("lstFiles"));
+                form.Press("btnJobIdListClear");
+                Assert.Empty(form.Items("lstJobIDs"));
+
+                AddRecipient(form, "Bob", "555-0101");
+                AddDocument(form, "/tmp/b.pdf");
+                form.Press("btnFormReset");
+                Assert.Empty(form.Items("lstRecipName"));
+                Assert.Empty(form.Items("lstFiles"));
+                Assert.Equal("", form.Find<System.Windows.Forms.TextBox>("txtFileName").Text);
+                Assert.Equal("Are you sure that you want to clear the whole form? (Login credentials will be retained)", WindowDriver.LastMessage);
+            });
+        }
+
+        [Theory]
+        [InlineData("scan.tif", 1)]
+        [InlineData("/home/u/Scan.TIFF", 1)]
+        [InlineData("report.pdf", 101)]
+        [InlineData("page.htm", 111)]
+        public void FileTypeComesFromTheFileNameExtension(string fileName, int fileTypeId)
+        {
+            Assert.Equal(fileTypeId, (int)Extensions.ToFileType(fileName));
+        }
+
+        [Fact]
+        public void FileTypeRefusesAnUnknownExtension()
+        {
+            Assert.Throws<ArgumentException>(() => Extensions.ToFileType("notes.txt"));
+            Assert.Throws<ArgumentException>(() => Extensions.ToFileType("no-extension"));
+        }
+    }
+}
