@@ -22,7 +22,7 @@ stop() {
 
 wait_for() {
   for _ in $(seq 1 60); do
-    curl -s -o /dev/null "$1" && return 0
+    curl -sf -o /dev/null "$1" && return 0
     sleep 1
   done
   echo "no answer from $1" >&2
