@@ -35,6 +35,20 @@ namespace Fax.Tests
         }
 
         [Fact]
+        public void L1_ProxyAsksForTheRealTimeStatusOfJobIds()
+        {
+            string jobId = QueueJob();
+            VelraRoWS.FaxService.RealTimeFaxStatusEx[] statusList;
+            VelraRoWS.FaxService.WSError error;
+
+            Assert.True(new VelraRoWS.FaxService.FaxWS().GetRealTimeFaxStatusEx("demo", "1234",
+                new[] { new VelraRoWS.FaxService.FaxJobId { JobId = jobId }, new VelraRoWS.FaxService.FaxJobId { JobId = "br0" } }, out statusList, out error));
+            Assert.Equal(new[] { jobId, "br0" }, new[] { statusList[0].FaxJobId, statusList[1].FaxJobId });
+            Assert.Equal(new[] { 3, 0 }, new[] { statusList[0].FaxJobStatusId, statusList[1].FaxJobStatusId });
+            Assert.Equal(1, statusList[0].RecipientTotalPageCount);
+        }
+
+        [Fact]
         public void J6_1_StatusOfAJobId()
         {
             string jobId = QueueJob();
