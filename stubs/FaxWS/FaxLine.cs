@@ -178,7 +178,7 @@ namespace FaxWSStub
                     break;
                 if (next.Expiry <= begin)
                 {
-                    Fail(next, next.Expiry.Value, Error(304, "Job expired before it could be sent"));
+                    Expire(next);
                     continue;
                 }
                 next.Began = begin;
@@ -186,7 +186,12 @@ namespace FaxWSStub
                 active = next;
             }
             foreach (Job job in jobs.Where(j => j.StatusId == 3 && j.Began == null && j.Expiry <= now))
-                Fail(job, job.Expiry.Value, Error(304, "Job expired before it could be sent"));
+                Expire(job);
+        }
+
+        private static void Expire(Job job)
+        {
+            Fail(job, job.Expiry.Value, Error(304, "Job expired before it could be sent"));
         }
 
         private static void Fail(Job job, DateTime at, WSError error)
