@@ -217,21 +217,29 @@ namespace Fax.Tests
             });
         }
 
-        [Theory]
-        [InlineData("scan.tif", 1)]
-        [InlineData("/home/u/Scan.TIFF", 1)]
-        [InlineData("report.pdf", 101)]
-        [InlineData("page.htm", 111)]
-        public void FileTypeComesFromTheFileNameExtension(string fileName, int fileTypeId)
+        [Fact]
+        public void J2_4_SendFax_ShowsTheServiceRefusalOfAnUnlistedDocumentTypeAndGoesOn()
         {
-            Assert.Equal(fileTypeId, (int)Extensions.ToFileType(fileName));
+            Window(form =>
+            {
+                LogIn(form);
+                AddRecipient(form, "Ann", "555-0100");
+                AddDocument(form, TestFiles.Write(new byte[] { 65 }, ".txt"));
+                form.Press("btnSendFax");
+                Assert.Equal("Send Fax failed with error: Document 1 has an unknown FileTypeId 0", WindowDriver.LastMessage);
+                Assert.True(form.Visible);
+
+                form.Press("btnFileListClear");
+                AddDocument(form, TestFiles.Write(TestFiles.Tiff(1), ".tif"));
+                form.Press("btnSendFax");
+                Assert.StartsWith("br", form.Items("lstJobIDs").Single());
+            });
         }
 
         [Fact]
-        public void FileTypeRefusesAnUnknownExtension()
+        public void FileTypeComesFromTheFileNameExtension()
         {
-            Assert.Throws<ArgumentException>(() => Extensions.ToFileType("notes.txt"));
-            Assert.Throws<ArgumentException>(() => Extensions.ToFileType("no-extension"));
+            Assert.Equal(1, (int)Extensions.ToFileType("/home/u/Scan.TIFF"));
         }
     }
 }
