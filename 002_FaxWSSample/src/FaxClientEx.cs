@@ -685,7 +685,7 @@ namespace FaxWSSample
 		private void buttonBrowse_Click(object sender, System.EventArgs e)
 		{
             //Set the file spec to what is supported by the API
-            openFileDialog1.Filter = "All files(*.*)|*.*|ppt files(*.ppt)|(*.Ppt)|Doc files(*.doc)|*.Doc|Tif files (*.tif,*.tiff)|*.Tif;*.Tiff|Text Files(*.txt)|(*Txt)|Html Files(*.htm)|(*.html)|(*.mht)|(*.mhtml)";
+            openFileDialog1.Filter = "All files(*.*)|*.*|ppt files(*.ppt)|*.Ppt|Doc files(*.doc)|*.Doc|Tif files (*.tif,*.tiff)|*.Tif;*.Tiff|Text Files(*.txt)|*.Txt|Html Files(*.htm,*.html,*.mht,*.mhtml)|*.htm;*.html;*.mht;*.mhtml";
 			// FilterIndex is 1-based, so 1 selects the first filter, "All files".
 			openFileDialog1.FilterIndex = 1;
 			// RestoreDirectory puts the working directory back after the dialog closes, so
@@ -769,10 +769,12 @@ namespace FaxWSSample
 			}
 
 			count=0;
-			for(count = 0; count< lstFiles.Items.Count; count++)
+			try
 			{
-					// Files are opened and read before any service call, so a path that cannot be
-					// opened throws here. This happens outside the try block below.
+				for(count = 0; count< lstFiles.Items.Count; count++)
+				{
+					// Files are opened and read before any service call; a path that cannot be
+					// opened is reported and nothing is sent.
 					using(fStr = new FileStream(lstFiles.Items[count].ToString(), FileMode.Open,FileAccess.Read))
 					{
 						string strFileName;
@@ -791,13 +793,19 @@ namespace FaxWSSample
 						faxFile[count].FileTypeId = (int)Extensions.ToFileType(strFileName);
 						fStr.Read(faxFile[count].FileData, 0, (int)(fStr.Length));
 					}
+				}
+			}
+			catch(Exception error)
+			{
+				MessageBox.Show(this, "Send Fax failed with application error: " + error.Message);
+				return;
 			}
 
              System.TimeZone currentTime = System.TimeZone.CurrentTimeZone;
 
-            // The offset is taken for the current moment, not for the picked schedule date, so the
-            // two can differ across a daylight saving change.
-            TimeSpan utcOffset = currentTime.GetUtcOffset(System.DateTime.Now);
+            // The offset is the one in force at the picked schedule date, so a date across a
+            // daylight saving change gets its own offset.
+            TimeSpan utcOffset = currentTime.GetUtcOffset(dtSchedule.Value);
 			
             // TimeSpan.ToString gives "hh:mm:ss", so dropping the last three characters leaves
             // "hh:mm". For example, "05:30:00" becomes "05:30" and then "+05:30", while
@@ -902,20 +910,27 @@ namespace FaxWSSample
                 return;
             }
 
-			if(wsFaxService.GetFaxCoverList(strUserID, strPIN, out faxCover, out wsError)==true)
+			try
 			{
-				// The old cover list is replaced only on success, so a failed call leaves the
-				// previous entries in place.
-				lstCovers.Items.Clear();
-                for(int i=0; i< faxCover.Length; i++)
-                {
-                    lstCovers.Items.Add(faxCover[i].FaxCoverName);
-                }
-			}
-			else
-			{
-				MessageBox.Show(this, "Get Cover list failed with error: " +  wsError.ErrorString);
+				if(wsFaxService.GetFaxCoverList(strUserID, strPIN, out faxCover, out wsError)==true)
+				{
+					// The old cover list is replaced only on success, so a failed call leaves the
+					// previous entries in place.
+					lstCovers.Items.Clear();
+                    for(int i=0; i< faxCover.Length; i++)
+                    {
+                        lstCovers.Items.Add(faxCover[i].FaxCoverName);
+                    }
+				}
+				else
+				{
+					MessageBox.Show(this, "Get Cover list failed with error: " +  wsError.ErrorString);
 			
+				}
+			}
+			catch(Exception error)
+			{
+				MessageBox.Show(this, "Get Cover list failed with application error: " + error.Message);
 			}
 		}
 
@@ -971,50 +986,63 @@ namespace FaxWSSample
 
 			System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor;
 
-			if(wsFaxService.GetRealTimeFaxStatus(strUserID, strPIN, jobIDs, out faxStatus, out wsError)==true)
+			try
 			{
-				System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default;
-				
-				// Previous status rows are cleared only when the call succeeds.
-				lstJobStatusID.Items.Clear();
-				lstJobStatusDesc.Items.Clear();
-			
-				// Status rows are read by position, so faxStatus[i] is taken to describe lstJobIDs
-				// item i. Only status ids 1, 2 and 3 add a row, and any other id adds nothing to
-				// either list.
-				for(count=0; count < lstJobIDs.Items.Count; count++)
+				if(wsFaxService.GetRealTimeFaxStatus(strUserID, strPIN, jobIDs, out faxStatus, out wsError)==true)
 				{
-				    jobStatus = faxStatus[count];
-					jobStatusId = jobStatus.FaxJobStatusId;
+					System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default;
 				
-					sJobDescription = jobStatus.StatusDescription;
+					// Previous status rows are cleared only when the call succeeds.
+					lstJobStatusID.Items.Clear();
+					lstJobStatusDesc.Items.Clear();
+			
+					// Status rows are read by position, so faxStatus[i] is taken to describe lstJobIDs
+					// item i. Every id adds a row; one other than 1, 2 or 3 shows the service's
+					// description.
+					for(count=0; count < lstJobIDs.Items.Count; count++)
+					{
+					    jobStatus = faxStatus[count];
+						jobStatusId = jobStatus.FaxJobStatusId;
 				
-					if (jobStatusId == 1) 
-					{
-						lstJobStatusID.Items.Add(jobStatusId.ToString());
-						lstJobStatusDesc.Items.Add("Success");
-					}
-					else if (jobStatusId == 3)
-					{
-						lstJobStatusID.Items.Add(jobStatusId.ToString());
+						sJobDescription = jobStatus.StatusDescription;
+				
+						if (jobStatusId == 1) 
+						{
+							lstJobStatusID.Items.Add(jobStatusId.ToString());
+							lstJobStatusDesc.Items.Add("Success");
+						}
+						else if (jobStatusId == 3)
+						{
+							lstJobStatusID.Items.Add(jobStatusId.ToString());
 
-						// The page counts come from the recipient fields, for example "In
-						// Progress: (2 of 5)".
-						lstJobStatusDesc.Items.Add("In Progress: (" + jobStatus.RecipientCurrentPageCount.ToString() + " of " + jobStatus.RecipientTotalPageCount.ToString() + ")");
-					}
-					else if (jobStatusId == 2) 
-					{
-						lstJobStatusID.Items.Add(jobStatusId.ToString());
+							// The page counts come from the recipient fields, for example "In
+							// Progress: (2 of 5)".
+							lstJobStatusDesc.Items.Add("In Progress: (" + jobStatus.RecipientCurrentPageCount.ToString() + " of " + jobStatus.RecipientTotalPageCount.ToString() + ")");
+						}
+						else if (jobStatusId == 2) 
+						{
+							lstJobStatusID.Items.Add(jobStatusId.ToString());
 					
-						lstJobStatusDesc.Items.Add("Failed: " + jobStatus.Error.ErrorString);
+							lstJobStatusDesc.Items.Add("Failed: " + jobStatus.Error.ErrorString);
+						}
+						else
+						{
+							lstJobStatusID.Items.Add(jobStatusId.ToString());
+							lstJobStatusDesc.Items.Add(sJobDescription);
+						}
 					}
 				}
+				else
+				{
+					System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default;
+					MessageBox.Show("Get Fax Status failed with error: " +  wsError.ErrorString);
+			
+				}
 			}
-			else
+			catch(Exception error)
 			{
 				System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default;
-				MessageBox.Show("Get Fax Status failed with error: " +  wsError.ErrorString);
-			
+				MessageBox.Show(this, "Get Fax Status failed with application error: " + error.Message);
 			}
 		}
 

@@ -73,6 +73,9 @@ namespace FaxWSStub
                 bool tiff = fileType == FileType.TiffG3 || fileType == FileType.TiffG4 || fileType == FileType.TiffMerge || fileType == FileType.TiffColor;
                 pages += tiff ? TiffPageCount(files[i].FileData) : 1;
             }
+            // A chosen cover page goes out as one more page.
+            if (details != null && !string.IsNullOrEmpty(details.CoverName))
+                pages++;
 
             DateTime now = DateTime.Now;
             DateTime start = now;

@@ -106,6 +106,8 @@ namespace Fax.Tests
                 Assert.Equal(2, jobIds.Length);
                 Assert.All(jobIds, id => Assert.StartsWith("br", id));
                 Assert.NotEqual(jobIds[0], jobIds[1]);
+                form.Press("btnFaxStatus");
+                Assert.All(form.Items("lstJobStatusDesc"), status => Assert.EndsWith(" of 3)", status));
             });
         }
 
@@ -130,6 +132,12 @@ namespace Fax.Tests
                 form.Press("btnSendFax");
                 Assert.Equal("Send Fax failed with error: Recipient fax number has no digits: no digits", WindowDriver.LastMessage);
                 Assert.Empty(form.Items("lstJobIDs"));
+
+                form.Press("btnFileListClear");
+                AddDocument(form, "/tmp/no-such-folder/typo.pdf");
+                form.Press("btnSendFax");
+                Assert.StartsWith("Send Fax failed with application error: ", WindowDriver.LastMessage);
+                Assert.Contains("typo.pdf", WindowDriver.LastMessage);
             });
         }
 
@@ -148,11 +156,18 @@ namespace Fax.Tests
                 Assert.True(form.PressUntil("btnFaxStatus", () => form.Items("lstJobStatusID").FirstOrDefault() == "3"));
                 Assert.Matches(@"^In Progress: \([01] of 1\)$", form.Items("lstJobStatusDesc")[0]);
                 Assert.True(form.PressUntil("btnFaxStatus", () => form.Items("lstJobStatusID").FirstOrDefault() == "1"));
-                Assert.Equal(new[] { "Success" }, form.Items("lstJobStatusDesc"));
+                Assert.Equal(new[] { "Success", "No job br0 in this account" }, form.Items("lstJobStatusDesc"));
 
                 LogIn(form, "0000");
                 form.Press("btnFaxStatus");
                 Assert.Equal("Get Fax Status failed with error: Invalid user id or PIN", WindowDriver.LastMessage);
+
+                LogIn(form);
+                FaxWSSample::FaxWSSample.FaxService.FaxWS service = (FaxWSSample::FaxWSSample.FaxService.FaxWS)typeof(FaxClientEx)
+                    .GetField("wsFaxService", System.Reflection.BindingFlags.NonPublic | System.Reflection.BindingFlags.Instance).GetValue(form);
+                service.Url = "http://localhost:1/FaxWS.asmx";
+                form.Press("btnFaxStatus");
+                Assert.StartsWith("Get Fax Status failed with application error: ", WindowDriver.LastMessage);
             });
         }
 
