@@ -81,7 +81,18 @@ namespace RealTimeStatusEx
 
                         // On false, only wsError is read. faxStatus is used only when the call
                         // succeeds.
-                        if (service.GetRealTimeFaxStatusEx(userId, pwd, faxJobId, out faxStatus, out wsError))
+                        bool answered;
+                        try
+                        {
+                            answered = service.GetRealTimeFaxStatusEx(userId, pwd, faxJobId, out faxStatus, out wsError);
+                        }
+                        catch (Exception exception)
+                        {
+                            MessageBox.Show("Get Fax Status failed with application error: " + exception.Message);
+                            return;
+                        }
+
+                        if (answered)
                         {
                             // The list is cleared only after a successful call, so a failed call
                             // leaves the previous results on screen.
@@ -195,7 +206,18 @@ namespace RealTimeStatusEx
                             return;
                         }
 
-                        if (service.GetRealTimeFaxStatusEx(userId, pwd, faxJobId, out faxStatus, out wsError))
+                        bool answered;
+                        try
+                        {
+                            answered = service.GetRealTimeFaxStatusEx(userId, pwd, faxJobId, out faxStatus, out wsError);
+                        }
+                        catch (Exception exception)
+                        {
+                            MessageBox.Show("Get Fax Status failed with application error: " + exception.Message);
+                            return;
+                        }
+
+                        if (answered)
                         {
                             Results.Items.Clear();
 
