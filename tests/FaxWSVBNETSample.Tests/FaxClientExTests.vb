@@ -106,6 +106,11 @@ Public Class FaxClientExTests
                 form.Press("btnSendFax")
                 Assert.Equal("Send Fax failed with error: Invalid user id or PIN", WindowDriver.LastMessage)
                 Assert.Empty(form.Items("lstJobIDs"))
+
+                AddDocument(form, "/tmp/no-such-folder/typo.pdf")
+                form.Press("btnSendFax")
+                Assert.StartsWith("Send Fax failed with application error: ", WindowDriver.LastMessage)
+                Assert.Contains("typo.pdf", WindowDriver.LastMessage)
             End Sub)
     End Sub
 

@@ -44,6 +44,10 @@ Public Class FaxClientTests
                     Assert.Equal(field.Value, WindowDriver.LastMessage)
                 Next
                 Assert.Equal("", form.Find(Of TextBox)("txtJobId").Text)
+
+                Fill(form, "1234", "/tmp/no-such-folder/typo.tif")
+                form.Press("btnSendFax")
+                Assert.StartsWith("Send Fax failed with application error: ", WindowDriver.LastMessage)
             End Sub)
     End Sub
 

@@ -58,7 +58,12 @@ Partial Public Class FaxClient
             Return
         End If
 
-        fs = New FileStream(FileNameToSend, FileMode.Open, FileAccess.Read)
+        Try
+            fs = New FileStream(FileNameToSend, FileMode.Open, FileAccess.Read)
+        Catch ex As Exception
+            MessageBox.Show("Send Fax failed with application error: " + ex.Message)
+            Return
+        End Try
         ' ReDim takes the upper bound, so a 1000-byte file gives indices 0 to 999. A zero-length
         ' file gives ReDim(-1), an empty array.
         ReDim PDFSTream(fs.Length - 1)
@@ -113,7 +118,12 @@ Partial Public Class FaxClient
 
         ' The service returns 1 for sent, 2 for failed and 3 for in progress. Any other value,
         ' including 0, falls through to the unknown message.
-        FaxStatus = wsFaxService.SimpleGetFaxStatus(tmpUserID, tmpPIN, JobID)
+        Try
+            FaxStatus = wsFaxService.SimpleGetFaxStatus(tmpUserID, tmpPIN, JobID)
+        Catch ex As Exception
+            MessageBox.Show("Get Fax Status failed with application error: " + ex.Message)
+            Return
+        End Try
 
         If FaxStatus = 2 Then
             MessageBox.Show("Fax failed.")

@@ -57,7 +57,7 @@ Public Partial Class FaxClientEx
     'Event handler to browse for available files to include in the fax.  Adding a filter capability allows for easy selection. 
     'More file types are supported but if additional options need to be added create additional filters.
     Private Sub button1_Click(sender As Object, e As EventArgs) Handles button1.Click
-        openFileDialog1.Filter = "All files(*.*)|*.*|Ppt fiels(*.ppt)|(*.Ppt)|Doc files(*.doc)|*.Doc|Tif files (*.tif,*.tiff)|*.Tif;*.Tiff|Text Files(*.txt)|(*Txt)"
+        openFileDialog1.Filter = "All files(*.*)|*.*|Ppt fiels(*.ppt)|*.Ppt|Doc files(*.doc)|*.Doc|Tif files (*.tif,*.tiff)|*.Tif;*.Tiff|Text Files(*.txt)|*.Txt"
 
         openFileDialog1.FilterIndex = 1
         openFileDialog1.RestoreDirectory = True
@@ -131,7 +131,12 @@ Public Partial Class FaxClientEx
         'the document and file index are set.  Also, the documents file type is set via a simple
         'and partial test for the ending of a file name.
         For idx As Integer = 0 To lstFiles.Items.Count - 1
-            fsFile = New FileStream(lstFiles.Items(idx).ToString(), FileMode.Open, FileAccess.Read)
+            Try
+                fsFile = New FileStream(lstFiles.Items(idx).ToString(), FileMode.Open, FileAccess.Read)
+            Catch ex As Exception
+                MessageBox.Show(Me, "Send Fax failed with application error: " + ex.Message)
+                Exit Sub
+            End Try
 
             files(idx) = New FaxJobFile
             ' The buffer is sized to the whole file, so each document is held fully in memory
@@ -168,7 +173,7 @@ Public Partial Class FaxClientEx
         'date time to the UTC time but to do that would require the computer time to be syncronized.  If the computers time isn't 
         'syncronized the deliver time will be off.
         Dim tz As TimeZone = TimeZone.CurrentTimeZone
-        faxTimezoneOffset = tz.GetUtcOffset(DateTime.Now)
+        faxTimezoneOffset = tz.GetUtcOffset(dtSchedule.Value)
         'some TimeZone offsets return a hh:mm:ss value hence the need to strip out the seconds
         strTimezone = faxTimezoneOffset.ToString().Substring(0, faxTimezoneOffset.ToString().Length - 3)
         'Add the easier to read string rep of the Timezone of the client back to the timezone string
@@ -219,21 +224,25 @@ Public Partial Class FaxClientEx
         '*****************************************************************
 
         'Submit fax job request
-        If wsFaxService.SendFaxEx(strUserID, strPIN, recips, files, sendFaxJob, JobID, faxNetworkTimeInSeconds, faxWSError) Then
-            'SendFaxEx method, if successful, returns the job ids of the submitted faxes.
-            'The faxNetworkTimeInSeconds variable represents the amount of time the Add Fax request spent on the Fax Server's network                
-            MessageBox.Show("Fax Server current Time To Free Port " + faxNetworkTimeInSeconds.ToString() + " sec.")
+        Try
+            If wsFaxService.SendFaxEx(strUserID, strPIN, recips, files, sendFaxJob, JobID, faxNetworkTimeInSeconds, faxWSError) Then
+                'SendFaxEx method, if successful, returns the job ids of the submitted faxes.
+                'The faxNetworkTimeInSeconds variable represents the amount of time the Add Fax request spent on the Fax Server's network                
+                MessageBox.Show("Fax Server current Time To Free Port " + faxNetworkTimeInSeconds.ToString() + " sec.")
 
-            ' Every job id returned is added to lstJobIDs, so a status check can be run straight
-            ' after sending.
-            For x As Integer = 0 To JobID.Length - 1
-                lstJobIDs.Items.Add(JobID(x).JobId)
-            Next
-        Else
-            MessageBox.Show(Me, "Send Fax failed with error: " + faxWSError.ErrorString)
-            Exit Sub
+                ' Every job id returned is added to lstJobIDs, so a status check can be run straight
+                ' after sending.
+                For x As Integer = 0 To JobID.Length - 1
+                    lstJobIDs.Items.Add(JobID(x).JobId)
+                Next
+            Else
+                MessageBox.Show(Me, "Send Fax failed with error: " + faxWSError.ErrorString)
+                Exit Sub
 
-        End If
+            End If
+        Catch ex As Exception
+            MessageBox.Show(Me, "Send Fax failed with application error: " + ex.Message)
+        End Try
 
     End Sub
     'Event handler for the GetCoverlist button
@@ -251,27 +260,31 @@ Public Partial Class FaxClientEx
         strUserID = txtUserID.Text.Trim()
         strPIN = txtPIN.Text.Trim()
 
-        If (String.IsNullOrEmpty(strUserID)) Then
-            MessageBox.Show("Please Enter User ID")
-            Exit Sub
+        Try
+            If (String.IsNullOrEmpty(strUserID)) Then
+                MessageBox.Show("Please Enter User ID")
+                Exit Sub
 
-        ElseIf (String.IsNullOrEmpty(strPIN)) Then
-            MessageBox.Show("Please Enter Password")
-            Exit Sub
+            ElseIf (String.IsNullOrEmpty(strPIN)) Then
+                MessageBox.Show("Please Enter Password")
+                Exit Sub
 
-        ElseIf (wsFaxService.GetFaxCoverList(strUserID, strPIN, covers, wsError)) Then
+            ElseIf (wsFaxService.GetFaxCoverList(strUserID, strPIN, covers, wsError)) Then
 
-            ' The list is cleared only after a successful call, so repeated clicks do not
-            ' duplicate covers, and a failed call leaves the old list in place.
-            lstCovers.Items.Clear()
-            For x As Integer = 0 To covers.Length - 1
+                ' The list is cleared only after a successful call, so repeated clicks do not
+                ' duplicate covers, and a failed call leaves the old list in place.
+                lstCovers.Items.Clear()
+                For x As Integer = 0 To covers.Length - 1
 
-                lstCovers.Items.Add(covers(x).FaxCoverName)
+                    lstCovers.Items.Add(covers(x).FaxCoverName)
 
-            Next
-        Else
-            MessageBox.Show(Me, "Get Cover list failed with error: " + wsError.ErrorString)
-        End If
+                Next
+            Else
+                MessageBox.Show(Me, "Get Cover list failed with error: " + wsError.ErrorString)
+            End If
+        Catch ex As Exception
+            MessageBox.Show(Me, "Get Cover list failed with application error: " + ex.Message)
+        End Try
 
     End Sub
 
@@ -317,46 +330,53 @@ Public Partial Class FaxClientEx
 
         'If the call is successful populate the jobStatus Listbox (displaying
         'the Job's current status
-        If wsFaxService.GetRealTimeFaxStatus(strUserID, strPIN, faxJobs, statusResults, faxError) Then
-            ' Previous results are cleared only on success; after a failure the old status rows
-            ' stay on screen.
-            lstJobStatusID.Items.Clear()
-            lstJobStatusDesc.Items.Clear()
-            'Loop through the returned array populating the display list boxes
-            For idx As Integer = 0 To lstJobIDs.Items.Count - 1
+        Try
+            If wsFaxService.GetRealTimeFaxStatus(strUserID, strPIN, faxJobs, statusResults, faxError) Then
+                ' Previous results are cleared only on success; after a failure the old status rows
+                ' stay on screen.
+                lstJobStatusID.Items.Clear()
+                lstJobStatusDesc.Items.Clear()
+                'Loop through the returned array populating the display list boxes
+                For idx As Integer = 0 To lstJobIDs.Items.Count - 1
 
-                ' The results are read by the position of each job in lstJobIDs, so statusResults
-                ' is expected to hold one entry per requested job, in the same order.
-                jobStatus = statusResults(idx)
+                    ' The results are read by the position of each job in lstJobIDs, so statusResults
+                    ' is expected to hold one entry per requested job, in the same order.
+                    jobStatus = statusResults(idx)
 
-                jobStatusID = jobStatus.FaxJobStatusId
-                jobStatusDescription = jobStatus.StatusDescription
+                    jobStatusID = jobStatus.FaxJobStatusId
+                    jobStatusDescription = jobStatus.StatusDescription
 
-                ' Only status ids 1, 2 and 3 add a row. Any other id adds nothing, so the two
-                ' status lists can end up shorter than lstJobIDs and no longer line up with it.
-                If (jobStatusID = 1) Then
-                    'Job is completed with a success
-                    lstJobStatusID.Items.Add(jobStatusID.ToString())
-                    lstJobStatusDesc.Items.Add("Success")
+                    ' Every id adds a row, so the two status lists line up with lstJobIDs; an id other
+                    ' than 1, 2 or 3 shows the service's description.
+                    If (jobStatusID = 1) Then
+                        'Job is completed with a success
+                        lstJobStatusID.Items.Add(jobStatusID.ToString())
+                        lstJobStatusDesc.Items.Add("Success")
 
-                ElseIf (jobStatusID = 3) Then
-                    'Job is in progress, display progress
-                    lstJobStatusID.Items.Add(jobStatusID.ToString())
-                    lstJobStatusDesc.Items.Add("In Progress: (" & jobStatus.RecipientCurrentPageCount.ToString() _
-                    & " of " & jobStatus.RecipientTotalPageCount.ToString() & ")")
-                ElseIf (jobStatusID = 2) Then
-                    'Job has completed with errors.  Retrieve the error message
-                    lstJobStatusID.Items.Add(jobStatusID.ToString())
-                    lstJobStatusDesc.Items.Add("Failed: " & jobStatus.Error.ErrorString)
+                    ElseIf (jobStatusID = 3) Then
+                        'Job is in progress, display progress
+                        lstJobStatusID.Items.Add(jobStatusID.ToString())
+                        lstJobStatusDesc.Items.Add("In Progress: (" & jobStatus.RecipientCurrentPageCount.ToString() _
+                        & " of " & jobStatus.RecipientTotalPageCount.ToString() & ")")
+                    ElseIf (jobStatusID = 2) Then
+                        'Job has completed with errors.  Retrieve the error message
+                        lstJobStatusID.Items.Add(jobStatusID.ToString())
+                        lstJobStatusDesc.Items.Add("Failed: " & jobStatus.Error.ErrorString)
 
-                End If
+                    Else
+                        lstJobStatusID.Items.Add(jobStatusID.ToString())
+                        lstJobStatusDesc.Items.Add(jobStatusDescription)
+                    End If
 
-            Next
-        Else
-            MessageBox.Show("Get Fax Status failed with error: " + faxError.ErrorString)
-            Exit Sub
+                Next
+            Else
+                MessageBox.Show("Get Fax Status failed with error: " + faxError.ErrorString)
+                Exit Sub
 
-        End If
+            End If
+        Catch ex As Exception
+            MessageBox.Show(Me, "Get Fax Status failed with application error: " + ex.Message)
+        End Try
 
     End Sub
     'Add job Id to the list of job ids to be requested
