@@ -19,24 +19,28 @@ namespace notifications
                 // same value.
                 if (fileStorageLocation == null)
                 {
+                    string location;
                     if (ConfigurationManager.AppSettings["FileStorageLocation"] == null)
                     {
                         log.ErrorFormat("FileStorageLocation not defined in web.config");
-                        fileStorageLocation = "c:\\faxstorage\\";
+                        location = "c:\\faxstorage\\";
                     }
                     else
                     {
-                        fileStorageLocation = ConfigurationManager.AppSettings["FileStorageLocation"];
+                        location = ConfigurationManager.AppSettings["FileStorageLocation"];
                     }
 
                     // The writer joins this folder and the file name with no separator. For
                     // example, "c:\data" becomes "c:\data\" and the file "42.txt" then lands at
                     // "c:\data\42.txt".
-                    if (!fileStorageLocation.EndsWith("\\"))
+                    if (!location.EndsWith("\\"))
                     {
-                        fileStorageLocation += "\\";
+                        location += "\\";
                     }
 
+                    // Set only once complete, so a request on another thread never reads the
+                    // folder without its backslash.
+                    fileStorageLocation = location;
                     log.InfoFormat("FileStorageLocation set to {0}", fileStorageLocation);
                 }
 

@@ -29,10 +29,10 @@ public partial class HttpPost : Page
 
             NameValueCollection collection = null;
 
-            // Content types are compared exactly. "text/xml; charset=utf-8" matches neither of the
-            // first two branches, leaving collection null, so the NotificationRequest constructor
-            // throws and the caller gets 500.
-            if (Request.ContentType == "text/xml")
+            // Content types are compared by their start, so parameters such as "; charset=utf-8"
+            // do not matter. A type no branch names leaves collection null, so the
+            // NotificationRequest constructor throws and the caller gets 500.
+            if (Request.ContentType.StartsWith("text/xml"))
             {
                 System.IO.StreamReader sr = new System.IO.StreamReader(Request.InputStream);
                 XmlDocument doc = new XmlDocument();
@@ -58,7 +58,7 @@ public partial class HttpPost : Page
                 collection.Add("StatusDescription", doc.SelectSingleNode("/FaxInformation/Status").InnerText);
 
             }
-            else if (Request.ContentType == "application/x-www-form-urlencoded")
+            else if (Request.ContentType.StartsWith("application/x-www-form-urlencoded"))
             {
                 // Params also merges the query string, cookies and server variables into the
                 // lookup.
@@ -76,8 +76,7 @@ public partial class HttpPost : Page
             if (Request.Files.Count == 1)
             {
                 HttpPostedFile file = Request.Files[0];
-                request.DeliveredImage = new byte[file.ContentLength];
-                file.InputStream.Read(request.DeliveredImage, 0, file.ContentLength);
+                request.DeliveredImage = new System.IO.BinaryReader(file.InputStream).ReadBytes(file.ContentLength);
             }
             
             RequestFileWriter writer = new RequestFileWriter(request);

@@ -100,12 +100,18 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J5_2_HttpPostReadsOnlyTheContentTypesItNames()
+        public void J5_2_HttpPostReadsXmlAndFormBodiesWhoseContentTypeNamesACharset()
         {
-            string jobId = NewJobId();
-            HttpResponseMessage response = Post("http-post.aspx", new StringContent("<FaxInformation><MessageId>" + jobId + "</MessageId></FaxInformation>", Encoding.UTF8, "text/xml"));
-            Assert.True((int)response.StatusCode >= 500);
-            Assert.False(File.Exists(Path.Combine(storage, jobId + ".txt")));
+            string xmlId = NewJobId(), formId = NewJobId();
+            string xml = "<FaxInformation><AccountId>acct</AccountId><ErrorCode>0</ErrorCode><ErrorString/><TimeSent>2026-12-15T10:00:00</TimeSent>"
+                + "<CallDuration>42</CallDuration><MessageId>" + xmlId + "</MessageId><StatusId>1</StatusId><NumPages>2</NumPages>"
+                + "<ReferenceId>ref</ReferenceId><RemoteCSID>5550100</RemoteCSID><Status>Success</Status></FaxInformation>";
+
+            Assert.Equal(HttpStatusCode.OK, Post("http-post.aspx", new StringContent(xml, Encoding.UTF8, "text/xml")).StatusCode);
+            Assert.Equal(HttpStatusCode.OK, Post("http-post.aspx", new StringContent("FaxJobId=" + formId + "&PageCount=6", Encoding.UTF8, "application/x-www-form-urlencoded")).StatusCode);
+
+            Assert.Contains("FaxJobId                 : " + xmlId, Stored(xmlId));
+            Assert.Contains("PageCount                : 6", Stored(formId));
         }
 
         [Fact]

@@ -150,8 +150,7 @@ namespace notifications.controller
                 if (request.Files.Count == 1)
                 {
                     HttpPostedFile file = request.Files[0];
-                    notificationRequest.DeliveredImage = new byte[file.ContentLength];
-                    file.InputStream.Read(notificationRequest.DeliveredImage, 0, file.ContentLength);
+                    notificationRequest.DeliveredImage = new System.IO.BinaryReader(file.InputStream).ReadBytes(file.ContentLength);
                 }
                 
                 writer.Write();
