@@ -36,9 +36,12 @@ namespace FaxSubmissionService
                 // Success or Failed along with the job id or error.
                 foreach (FaxSubmission faxSubmission in submissionList)
                 {
-                    // If this first update fails, its exception is only logged and the fax is
-                    // still sent.
-                    UpdateFaxResult(faxSubmission);
+                    // If this first update fails, the fax is not sent and the row stays pending
+                    // for the next run.
+                    if (!UpdateFaxResult(faxSubmission))
+                    {
+                        continue;
+                    }
                     SubmitFax(faxSubmission);
                     UpdateFaxResult(faxSubmission);
                 }
@@ -120,7 +123,7 @@ namespace FaxSubmissionService
         #endregion
 
         #region UpdateFaxResult
-        private static void UpdateFaxResult(FaxSubmission faxSubmission)
+        private static bool UpdateFaxResult(FaxSubmission faxSubmission)
         {
             
 
@@ -166,11 +169,13 @@ namespace FaxSubmissionService
                         try
                         {
                             cmd.ExecuteNonQuery();
+                            return true;
                         }
                         catch(Exception ex)
                         {
                             log.ErrorFormat("Error updating fax submission information for FaxSubmissionId {0}", faxSubmission.FaxSubmissionId);
                             log.Error("Exception information", ex);
+                            return false;
                         }
                     }
                 }

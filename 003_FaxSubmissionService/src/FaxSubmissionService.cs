@@ -17,6 +17,7 @@ namespace FaxSubmissionService
 
         private static readonly ILog log = LogManager.GetLogger("FaxSubmissionService");
         private static int syncPoint = 0;
+        private volatile bool stopped;
         
         public FaxSubmissionService()
         {
@@ -29,6 +30,7 @@ namespace FaxSubmissionService
             log.Debug("Entering OnStart");
             // The first run waits a full Config.CheckInterval; later intervals come from
             // CalculateNextCheckInterval.
+            stopped = false;
             timer = new Timer(Config.CheckInterval);
             timer.Elapsed += timer_Elapsed;
             timer.Enabled = true;
@@ -37,6 +39,7 @@ namespace FaxSubmissionService
         protected override void OnStop()
         {
             log.Debug("Entering OnStop");
+            stopped = true;
             timer.Enabled = false;
         }
         
@@ -80,9 +83,10 @@ namespace FaxSubmissionService
                         log.Debug("Time Taken: " + watch.Elapsed.TotalSeconds);
 
                         // The next interval is derived from how long this run took, and the timer
-                        // is always re-enabled in finally, even after an error.
+                        // is re-enabled in finally, even after an error, unless the service was
+                        // stopped during the run.
                         timer.Interval = Config.CalculateNextCheckInterval(watch.ElapsedMilliseconds);
-                        timer.Enabled = true;
+                        timer.Enabled = !stopped;
                     }
                     // Cleared only after the timer has been re-armed; if this line is never
                     // reached, every later tick is skipped as reentrant.
