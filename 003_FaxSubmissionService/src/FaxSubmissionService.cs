@@ -17,7 +17,8 @@ namespace FaxSubmissionService
 
         private static readonly ILog log = LogManager.GetLogger("FaxSubmissionService");
         private static int syncPoint = 0;
-        private volatile bool stopped;
+        private bool stopped;
+        private readonly object stopSync = new object();
         
         public FaxSubmissionService()
         {
@@ -39,8 +40,11 @@ namespace FaxSubmissionService
         protected override void OnStop()
         {
             log.Debug("Entering OnStop");
-            stopped = true;
-            timer.Enabled = false;
+            lock (stopSync)
+            {
+                stopped = true;
+                timer.Enabled = false;
+            }
         }
         
         private void timer_Elapsed(object sender, ElapsedEventArgs e)
@@ -86,7 +90,10 @@ namespace FaxSubmissionService
                         // is re-enabled in finally, even after an error, unless the service was
                         // stopped during the run.
                         timer.Interval = Config.CalculateNextCheckInterval(watch.ElapsedMilliseconds);
-                        timer.Enabled = !stopped;
+                        lock (stopSync)
+                        {
+                            timer.Enabled = !stopped;
+                        }
                     }
                     // Cleared only after the timer has been re-armed; if this line is never
                     // reached, every later tick is skipped as reentrant.
