@@ -21,7 +21,7 @@ namespace FaxSubmissionService
         private static string connectionString;
         private static string faxWSUsername;
         private static string faxWSPassword;
-        private static int? checkInverval;
+        private static int? checkInterval;
         #endregion
 
         #region Private Methods
@@ -48,24 +48,24 @@ namespace FaxSubmissionService
         {
             get
             {
-                if (!checkInverval.HasValue)
+                if (!checkInterval.HasValue)
                 {
                     if (ConfigurationManager.AppSettings["CheckInterval"] != null)
                     {
                         // The setting is in seconds and is stored in milliseconds; Convert.ToInt16
                         // throws on values above 32767 or on non-numeric text, and nothing here
                         // catches that.
-                        checkInverval = (Convert.ToInt16(ConfigurationManager.AppSettings["CheckInterval"]) * 1000);
+                        checkInterval = (Convert.ToInt16(ConfigurationManager.AppSettings["CheckInterval"]) * 1000);
                     }
                     else
                     {
-                        checkInverval = 60000; //default one minute
+                        checkInterval = 60000; //default one minute
                     }
 
-                    log.DebugFormat("Setting Check Interval to {0} seconds", checkInverval.Value / 1000);
+                    log.DebugFormat("Setting Check Interval to {0} seconds", checkInterval.Value / 1000);
                 }
 
-                return checkInverval.Value;
+                return checkInterval.Value;
             }
         }
 

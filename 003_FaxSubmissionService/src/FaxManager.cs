@@ -202,7 +202,7 @@ namespace FaxSubmissionService
                 FaxJobRecipient[] faxJobRecipients = new FaxJobRecipient[1];
                 FaxJobFile[] faxJobFiles = new FaxJobFile[1];
                 FaxJobId[] returnFaxJobIds = null;
-                long lTotalPageCount = 0;
+                long timeToFreePort = 0;
                 WSError wsErr = null;
 
                 FaxJobRecipient faxJobRecipient = new FaxJobRecipient();
@@ -225,7 +225,7 @@ namespace FaxSubmissionService
 
                 // On a false return wsErr carries the error text; any exception, including one
                 // from the service call, marks the submission Failed with the exception message.
-                if (!faxWS.SendFaxEx(Config.FaxWSUsername, Config.FaxWSPassword, faxJobRecipients, faxJobFiles, faxJob, out returnFaxJobIds, out lTotalPageCount, out wsErr))
+                if (!faxWS.SendFaxEx(Config.FaxWSUsername, Config.FaxWSPassword, faxJobRecipients, faxJobFiles, faxJob, out returnFaxJobIds, out timeToFreePort, out wsErr))
                 {
                     //err reporting
                     faxSubmission.SubmissionStatus = SubmissionStatus.Failed;
@@ -428,8 +428,7 @@ namespace FaxSubmissionService
                             cmd.Parameters.AddWithValue("@FaxError", faxStatusResult.FaxError);
                         }
 
-                        // The null check only has effect if FaxCompletedDate is a nullable type;
-                        // unset values then leave the stored date unchanged.
+                        // An unset (null) FaxCompletedDate leaves the stored date unchanged.
                         if (faxStatusResult.FaxCompletedDate != null)
                         {
                             cmd.CommandText += " ,FaxCompletedDate = @FaxCompletedDate";

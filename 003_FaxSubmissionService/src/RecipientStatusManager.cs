@@ -49,12 +49,12 @@ namespace FaxSubmissionService
             }
         }
 
-        public static Int16 ConvertRecipientStatusToInt(RecipientStatus recipientStatusId)
+        public static Int16 ConvertRecipientStatusToInt(RecipientStatus recipientStatus)
         {
             try
             {
-                log.DebugFormat("Converted from RecipientStatus.{0} to integer {1}", recipientStatusId.ToString(), Convert.ToInt16(recipientStatusId));
-                return Convert.ToInt16(recipientStatusId);
+                log.DebugFormat("Converted from RecipientStatus.{0} to integer {1}", recipientStatus.ToString(), Convert.ToInt16(recipientStatus));
+                return Convert.ToInt16(recipientStatus);
             }
             finally
             {
