@@ -235,7 +235,7 @@ Partial Public Class FaxClient
         Me.btnFaxStatus.Size = New System.Drawing.Size(128, 24)
         Me.btnFaxStatus.TabIndex = 8
         Me.btnFaxStatus.Text = "Get Fax Status"
-        AddHandler Me.btnFaxStatus.Click, New System.EventHandler(AddressOf Me.btnFaxStatus_Click_1)
+        AddHandler Me.btnFaxStatus.Click, New System.EventHandler(AddressOf Me.btnFaxStatus_Click)
         '
         'txtJobId
         '
@@ -268,7 +268,7 @@ Partial Public Class FaxClient
         Me.Name = "FaxClient"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Fax Web Service Client"
-        AddHandler Me.Load, New System.EventHandler(AddressOf Me.frmMain_Load)
+        AddHandler Me.Load, New System.EventHandler(AddressOf Me.FaxClient_Load)
         Me.groupBox1.ResumeLayout(False)
         Me.groupBox2.ResumeLayout(False)
         Me.groupBox3.ResumeLayout(False)

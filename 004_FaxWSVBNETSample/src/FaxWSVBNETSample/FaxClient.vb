@@ -20,7 +20,7 @@ Partial Public Class FaxClient
     Private Sub btnSendFax_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim tmpUserID As String = String.Empty
         Dim tmpPIN As String = String.Empty
-        Dim PDFSTream As Byte() = Nothing
+        Dim FileData As Byte() = Nothing
         Dim fs As FileStream = Nothing
         Dim FileNameToSend As String = String.Empty
         Dim RecipientName As String = String.Empty
@@ -66,11 +66,11 @@ Partial Public Class FaxClient
         End Try
         ' ReDim takes the upper bound, so a 1000-byte file gives indices 0 to 999. A zero-length
         ' file gives ReDim(-1), an empty array.
-        ReDim PDFSTream(fs.Length - 1)
-        fs.Read(PDFSTream, 0, fs.Length)
+        ReDim FileData(fs.Length - 1)
+        fs.Read(FileData, 0, fs.Length)
         fs.Close()
 
-        FaxReturnVal = wsFaxService.SimpleSendFax(tmpUserID, tmpPIN, RecipientName, RecipientFaxNumber, PDFSTream)
+        FaxReturnVal = wsFaxService.SimpleSendFax(tmpUserID, tmpPIN, RecipientName, RecipientFaxNumber, FileData)
 
         ' The returned job ID goes straight into the status box, so a status check can follow
         ' without retyping.
@@ -78,7 +78,7 @@ Partial Public Class FaxClient
 
     End Sub
 
-    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FaxClient_Load(ByVal sender As Object, ByVal e As System.EventArgs)
 
     End Sub
 
@@ -94,7 +94,7 @@ Partial Public Class FaxClient
 
     End Sub
 
-    Private Sub btnFaxStatus_Click_1(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnFaxStatus_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim tmpUserID As String = String.Empty
         Dim tmpPIN As String = String.Empty
         Dim JobID As String = String.Empty
