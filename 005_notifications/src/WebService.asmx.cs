@@ -29,8 +29,6 @@ namespace notifications
             string ErrorString, 
             [System.Xml.Serialization.XmlElementAttribute(DataType = "base64Binary")] byte[] DeliveredImage)
         {
-            string retval = "Success";
-
             NotificationRequest notificationRequest = new NotificationRequest
             {
                 AccountId = AccountId,
@@ -53,7 +51,7 @@ namespace notifications
             writer.Write();
 
             // "Success" is returned only after the files have been written.
-            return retval;
+            return "Success";
         }
     }
 }
