@@ -38,8 +38,7 @@ namespace RealTimeStatusEx
             VelraRoWS.FaxService.RealTimeFaxStatusEx[] faxStatus = null;
             VelraRoWS.FaxService.WSError wsError = null;
             int recordsCnt = 0;
-            int reocrdsFound = 0;
-            string status = string.Empty;
+            int recordsFound = 0;
 
             VelraRoWS.FaxService.RealTimeFaxStatusEx fax = null;
 
@@ -77,7 +76,7 @@ namespace RealTimeStatusEx
                         faxStatus = new VelraRoWS.FaxService.RealTimeFaxStatusEx[1];
 
                         faxJobId[0] = new VelraRoWS.FaxService.FaxJobId();
-                        faxJobId[0].JobId = fname.ToString();
+                        faxJobId[0].JobId = fname;
 
                         // On false, only wsError is read. faxStatus is used only when the call
                         // succeeds.
@@ -105,33 +104,32 @@ namespace RealTimeStatusEx
                                 fax = faxStatus[i];
                                 // The counter now holds the status code: 1 is success, 2 is
                                 // failure and 3 is in progress.
-                                reocrdsFound = fax.FaxJobStatusId;
-                                status = fax.StatusDescription;
-                                if (reocrdsFound == 1)
+                                recordsFound = fax.FaxJobStatusId;
+                                if (recordsFound == 1)
                                 {
                                     // The code follows the job id text with no separator. For
                                     // example, status 3 at page 2 of 5 ends in "3In Progress: (2
                                     // of 5)".
                                     Results.Items.Add(fax.FaxJobId.ToString()
-                                        + reocrdsFound.ToString()
+                                        + recordsFound.ToString()
                                         + "(Success)");
                                 }
-                                else if (reocrdsFound == 3)
+                                else if (recordsFound == 3)
                                 {
                                     Results.Items.Add(fax.FaxJobId.ToString()
-                                        + reocrdsFound.ToString()
+                                        + recordsFound.ToString()
                                         + "In Progress: ("
                                         + fax.RecipientCurrentPageCount.ToString()
                                         + " of "
                                         + fax.RecipientTotalPageCount.ToString()
                                         + ")");
                                 }
-                                else if (reocrdsFound == 2)
+                                else if (recordsFound == 2)
                                 {
                                     // Only this branch reads fax.Error, so it is relied on only
                                     // for status 2.
                                     Results.Items.Add(fax.FaxJobId.ToString()
-                                        + reocrdsFound.ToString()
+                                        + recordsFound.ToString()
                                         + "Failed: "
                                         + fax.Error.ErrorString);
                                 }
@@ -145,45 +143,45 @@ namespace RealTimeStatusEx
                     }
                     else
                     {
-                        reocrdsFound = 0;
+                        recordsFound = 0;
 
                         try
                         {
                             // The first pass only counts lines so both arrays can be sized before
                             // they are filled. Every line counts, blank ones included.
-                            using (StreamReader file = new StreamReader(fname.ToString()))
+                            using (StreamReader file = new StreamReader(fname))
                             {
                                 while (file.ReadLine() != null)
                                 {
-                                    reocrdsFound++;
+                                    recordsFound++;
                                 }
                             }
                         }
-                        catch (Exception exception)
+                        catch (Exception)
                         {
                             MessageBox.Show("The file could not be read:" + fname);
                             return;
                         }
 
                         // A file with no lines stops here, before any call to the service.
-                        if (reocrdsFound == 0)
+                        if (recordsFound == 0)
                         {
                             MessageBox.Show("The records found in " + fname);
                             return;
                         }
 
-                        recordsCnt = reocrdsFound;
+                        recordsCnt = recordsFound;
 
                         faxJobId = new VelraRoWS.FaxService.FaxJobId[recordsCnt];
                         faxStatus = new VelraRoWS.FaxService.RealTimeFaxStatusEx[recordsCnt];
 
                         // The counter is reused as the write index for the second pass over the
                         // same file.
-                        reocrdsFound = 0;
+                        recordsFound = 0;
 
                         try
                         {
-                            using (StreamReader file = new StreamReader(fname.ToString()))
+                            using (StreamReader file = new StreamReader(fname))
                             {
                                 string line;
                                 while ((line = file.ReadLine()) != null)
@@ -193,14 +191,14 @@ namespace RealTimeStatusEx
                                     line = line.TrimStart();
                                     line = line.TrimEnd();
 
-                                    faxJobId[reocrdsFound] = new VelraRoWS.FaxService.FaxJobId();
-                                    faxJobId[reocrdsFound].JobId = line;
+                                    faxJobId[recordsFound] = new VelraRoWS.FaxService.FaxJobId();
+                                    faxJobId[recordsFound].JobId = line;
 
-                                    reocrdsFound++;
+                                    recordsFound++;
                                 }
                             }
                         }
-                        catch (Exception exception)
+                        catch (Exception)
                         {
                             MessageBox.Show("The file could not be read:" + fname);
                             return;
@@ -224,28 +222,27 @@ namespace RealTimeStatusEx
                             for (int i = 0; i < faxStatus.Length; i++)
                             {
                                 fax = faxStatus[i];
-                                reocrdsFound = fax.FaxJobStatusId;
-                                status = fax.StatusDescription;
-                                if (reocrdsFound == 1)
+                                recordsFound = fax.FaxJobStatusId;
+                                if (recordsFound == 1)
                                 {
                                     Results.Items.Add(fax.FaxJobId.ToString()
-                                        + reocrdsFound.ToString()
+                                        + recordsFound.ToString()
                                         + "(Success)");
                                 }
-                                else if (reocrdsFound == 3)
+                                else if (recordsFound == 3)
                                 {
                                     Results.Items.Add(fax.FaxJobId.ToString()
-                                        + reocrdsFound.ToString()
+                                        + recordsFound.ToString()
                                         + "In Progress: ("
                                         + fax.RecipientCurrentPageCount.ToString()
                                         + " of "
                                         + fax.RecipientTotalPageCount.ToString()
                                         + ")");
                                 }
-                                else if (reocrdsFound == 2)
+                                else if (recordsFound == 2)
                                 {
                                     Results.Items.Add(fax.FaxJobId.ToString()
-                                        + reocrdsFound.ToString()
+                                        + recordsFound.ToString()
                                         + "Failed: "
                                         + fax.Error.ErrorString);
                                 }
