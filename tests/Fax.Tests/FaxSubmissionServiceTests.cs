@@ -75,7 +75,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J3_1_SendsEachPendingSubmission()
+        public void SendsEachPendingSubmission()
         {
             long sent = Queue("+1 555 0100", TestFiles.Tiff(2), "tif");
             long refused = Queue("no number", new byte[] { 1 }, "pdf");
@@ -90,7 +90,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J3_1_LeavesEveryRowPendingWhileOneHasAnUnknownExtension()
+        public void LeavesEveryRowPendingWhileOneHasAnUnknownExtension()
         {
             long unknown = Queue("555-0100", new byte[] { 1 }, "xyz");
             long other = Queue("555-0100", new byte[] { 1 }, "pdf");
@@ -112,7 +112,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J3_2_StoresTheFinalStatusOfSubmittedFaxes()
+        public void StoresTheFinalStatusOfSubmittedFaxes()
         {
             long id = Queue("555-0100", TestFiles.Tiff(1), "tiff");
             FaxManager.ProcessFaxSubmissions();
@@ -133,7 +133,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J3_3_RunsAsAServiceEveryIntervalUntilStopped()
+        public void RunsAsAServiceEveryIntervalUntilStopped()
         {
             string bin = Path.Combine(TestFiles.Root, "003_FaxSubmissionService", "src", "bin", "Debug", "net48");
             string log = Path.Combine(bin, "logs", "FaxSubmissionService.log");
@@ -163,7 +163,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J3_4_InstallerInstallsTheServiceUnderItsName()
+        public void InstallerInstallsTheServiceUnderItsName()
         {
             ServiceInstaller installer = new FaxSubmissionServiceInstaller().Installers.OfType<ServiceInstaller>().Single();
             Assert.Equal(new FaxSubmissionService.FaxSubmissionService().ServiceName, installer.ServiceName);

@@ -36,7 +36,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J2_1_AddRecipients()
+        public void AddRecipients()
         {
             Window(form =>
             {
@@ -54,7 +54,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J2_2_AddDocuments()
+        public void AddDocuments()
         {
             string browsed = TestFiles.Write(TestFiles.Tiff(1), ".tif");
             Window(form =>
@@ -72,7 +72,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J2_3_GetCovers()
+        public void GetCovers()
         {
             Window(form =>
             {
@@ -87,7 +87,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J2_4_SendFax()
+        public void SendFax()
         {
             Window(form =>
             {
@@ -112,7 +112,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J2_4_SendFax_RefusesMissingFieldsAndServiceErrors()
+        public void SendFax_RefusesMissingFieldsAndServiceErrors()
         {
             Window(form =>
             {
@@ -142,7 +142,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J2_5_GetFaxStatus()
+        public void GetFaxStatus()
         {
             Window(form =>
             {
@@ -172,7 +172,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J2_6_CancelFax()
+        public void CancelFax()
         {
             Window(form =>
             {
@@ -198,7 +198,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J2_7_ClearListsAndResetForm()
+        public void ClearListsAndResetForm()
         {
             Window(form =>
             {
@@ -233,7 +233,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J2_4_SendFax_ShowsTheServiceRefusalOfAnUnlistedDocumentTypeAndGoesOn()
+        public void SendFax_ShowsTheServiceRefusalOfAnUnlistedDocumentTypeAndGoesOn()
         {
             Window(form =>
             {

@@ -51,7 +51,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J5_1_HttpGetStoresTheQueryFields()
+        public void HttpGetStoresTheQueryFields()
         {
             string jobId = NewJobId();
             HttpResponseMessage response = http.GetAsync("http-get.aspx?FaxJobId=" + jobId + "&AccountId=acct&PageCount=3&FaxJobStatusId=1").Result;
@@ -63,7 +63,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J5_2_HttpPostStoresXmlFormAndMultipartBodies()
+        public void HttpPostStoresXmlFormAndMultipartBodies()
         {
             string xmlId = NewJobId(), formId = NewJobId(), multipartId = NewJobId();
             StringContent xml = new StringContent("<FaxInformation><AccountId>acct</AccountId><ErrorCode>0</ErrorCode><ErrorString/>"
@@ -85,7 +85,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J5_2_HttpPostAnswers500WithTheMessageForABodyItCannotRead()
+        public void HttpPostAnswers500WithTheMessageForABodyItCannotRead()
         {
             StringContent broken = new StringContent("<FaxInformation><MessageId>x</MessageId>");
             broken.Headers.ContentType = new MediaTypeHeaderValue("text/xml");
@@ -100,7 +100,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J5_2_HttpPostReadsXmlAndFormBodiesWhoseContentTypeNamesACharset()
+        public void HttpPostReadsXmlAndFormBodiesWhoseContentTypeNamesACharset()
         {
             string xmlId = NewJobId(), formId = NewJobId();
             string xml = "<FaxInformation><AccountId>acct</AccountId><ErrorCode>0</ErrorCode><ErrorString/><TimeSent>2026-12-15T10:00:00</TimeSent>"
@@ -115,7 +115,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J5_3_SoapNotificationIsStoredAndAnsweredSuccess()
+        public void SoapNotificationIsStoredAndAnsweredSuccess()
         {
             string jobId = NewJobId();
             StringContent envelope = new StringContent("<?xml version=\"1.0\" encoding=\"utf-8\"?>"
@@ -136,7 +136,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J5_4_WebApiStoresEachKindOfNotification()
+        public void WebApiStoresEachKindOfNotification()
         {
             string getId = NewJobId(), postId = NewJobId(), jsonId = NewJobId(), multipartId = NewJobId();
 
@@ -152,7 +152,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J5_4_WebApiRefusesWhatItCannotStore()
+        public void WebApiRefusesWhatItCannotStore()
         {
             Assert.Equal(HttpStatusCode.MethodNotAllowed, Post("api/notification/multipart", Form(NewJobId())).StatusCode);
             Assert.Equal(HttpStatusCode.InternalServerError, Post("api/notification/post", new StringContent("PageCount=1", Encoding.UTF8, "application/x-www-form-urlencoded")).StatusCode);

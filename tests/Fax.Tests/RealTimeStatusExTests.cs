@@ -35,7 +35,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void L1_ProxyAsksForTheRealTimeStatusOfJobIds()
+        public void ProxyAsksForTheRealTimeStatusOfJobIds()
         {
             string jobId = QueueJob();
             VelraRoWS.FaxService.RealTimeFaxStatusEx[] statusList;
@@ -49,7 +49,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J6_1_StatusOfAJobId()
+        public void StatusOfAJobId()
         {
             string jobId = QueueJob();
             Window(jobId, form =>
@@ -65,7 +65,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J6_2_StatusOfAFileOfJobIds()
+        public void StatusOfAFileOfJobIds()
         {
             string waiting = QueueJob(), cancelled = QueueJob();
             WSError error;
@@ -79,7 +79,7 @@ namespace Fax.Tests
         }
 
         [Fact]
-        public void J6_3_BrowseForTheFile()
+        public void BrowseForTheFile()
         {
             string file = TestFiles.Write(new byte[0], ".txt");
             Window("", form =>

@@ -20,7 +20,7 @@ Public Class FaxClientExTests
     End Sub
 
     <Fact>
-    Public Sub J4_3_AddRecipients()
+    Public Sub AddRecipients()
         WindowDriver.Run(Of FaxClientEx)(
             Sub(form)
                 AddRecipient(form, "Ann", "555-0100")
@@ -37,7 +37,7 @@ Public Class FaxClientExTests
     End Sub
 
     <Fact>
-    Public Sub J4_4_AddDocuments()
+    Public Sub AddDocuments()
         Dim browsed As String = TiffFile(1)
         WindowDriver.Run(Of FaxClientEx)(
             Sub(form)
@@ -54,7 +54,7 @@ Public Class FaxClientExTests
     End Sub
 
     <Fact>
-    Public Sub J4_5_GetCovers()
+    Public Sub GetCovers()
         WindowDriver.Run(Of FaxClientEx)(
             Sub(form)
                 LogIn(form)
@@ -68,7 +68,7 @@ Public Class FaxClientExTests
     End Sub
 
     <Fact>
-    Public Sub J4_6_SendFax()
+    Public Sub SendFax()
         Dim tiff As String = TiffFile(2)
         WindowDriver.Run(Of FaxClientEx)(
             Sub(form)
@@ -87,7 +87,7 @@ Public Class FaxClientExTests
     End Sub
 
     <Fact>
-    Public Sub J4_6_SendFaxRefusesMissingFieldsAndServiceErrors()
+    Public Sub SendFaxRefusesMissingFieldsAndServiceErrors()
         WindowDriver.Run(Of FaxClientEx)(
             Sub(form)
                 form.Press("btnSendFax")
@@ -115,7 +115,7 @@ Public Class FaxClientExTests
     End Sub
 
     <Fact>
-    Public Sub J4_7_GetFaxStatus()
+    Public Sub GetFaxStatus()
         Dim tiff As String = TiffFile(1)
         WindowDriver.Run(Of FaxClientEx)(
             Sub(form)
@@ -136,7 +136,7 @@ Public Class FaxClientExTests
     End Sub
 
     <Fact>
-    Public Sub J4_8_AddJobId()
+    Public Sub AddJobId()
         WindowDriver.Run(Of FaxClientEx)(
             Sub(form)
                 form.SetText("txtJobId", " br1001 ")
@@ -150,7 +150,7 @@ Public Class FaxClientExTests
     End Sub
 
     <Fact>
-    Public Sub J4_9_CancelFax()
+    Public Sub CancelFax()
         WindowDriver.Run(Of FaxClientEx)(
             Sub(form)
                 LogIn(form)

@@ -12,7 +12,7 @@ Public Class FaxClientTests
     End Sub
 
     <Fact>
-    Public Sub J4_1_SendFaxWithSimpleSendFax()
+    Public Sub SendFaxWithSimpleSendFax()
         Dim tiff As String = TiffFile(1)
         WindowDriver.Run(Of FaxClient)(
             Sub(form)
@@ -30,7 +30,7 @@ Public Class FaxClientTests
     End Sub
 
     <Fact>
-    Public Sub J4_1_SendFaxRefusesEmptyFields()
+    Public Sub SendFaxRefusesEmptyFields()
         WindowDriver.Run(Of FaxClient)(
             Sub(form)
                 Dim expected As New Dictionary(Of String, String) From {
@@ -52,7 +52,7 @@ Public Class FaxClientTests
     End Sub
 
     <Fact>
-    Public Sub J4_2_GetFaxStatusWithSimpleGetFaxStatus()
+    Public Sub GetFaxStatusWithSimpleGetFaxStatus()
         Dim tiff As String = TiffFile(1)
         WindowDriver.Run(Of FaxClient)(
             Sub(form)
